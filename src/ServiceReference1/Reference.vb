@@ -4,6 +4,20 @@ Option Explicit On
 
 Namespace ServiceReference1
     
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.ServiceModel.MessageContractAttribute(IsWrapped:=false),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Public Class GetTicketNamesRequest
+        
+        <System.ServiceModel.MessageBodyMemberAttribute(Name:="GetTicketNames", [Namespace]:="http://tempuri.org/", Order:=0)>  _
+        Public Body As BelveVan.ServiceReference1.GetTicketNamesRequestBody
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+    End Class
+    
     ''' <summary>
     ''' The namespace must match the server's XML namespace, or fields are silently ignored.
     ''' </summary>
@@ -85,5 +99,28 @@ Namespace ServiceReference1
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/GetTicketNames", ReplyAction:="*")>  _
         Function GetTicketNames(ByVal request As BelveVan.ServiceReference1.GetTicketNamesRequest) As BelveVan.ServiceReference1.GetTicketNamesResponse
     End Interface
+    
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.ServiceModel", "4.0.0.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute()>  _
+    Public Class Service1SoapClient
+        Inherits System.ServiceModel.ClientBase(Of BelveVan.ServiceReference1.Service1Soap)
+        Implements BelveVan.ServiceReference1.Service1Soap
+        
+        Public Sub New()
+            MyBase.New
+        End Sub
+        
+        <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
+        Function BelveVan_ServiceReference1_Service1Soap_GetTicketNames(ByVal request As BelveVan.ServiceReference1.GetTicketNamesRequest) As BelveVan.ServiceReference1.GetTicketNamesResponse Implements BelveVan.ServiceReference1.Service1Soap.GetTicketNames
+            Return MyBase.Channel.GetTicketNames(request)
+        End Function
+        
+        Public Function GetTicketNames(ByVal barcode As String) As String
+            Dim inValue As BelveVan.ServiceReference1.GetTicketNamesRequest = New BelveVan.ServiceReference1.GetTicketNamesRequest()
+            inValue.Body = New BelveVan.ServiceReference1.GetTicketNamesRequestBody(barcode)
+            Dim retVal As BelveVan.ServiceReference1.GetTicketNamesResponse = CType(Me,BelveVan.ServiceReference1.Service1Soap).GetTicketNames(inValue)
+            Return retVal.Body.GetTicketNamesResult
+        End Function
+    End Class
     
 End Namespace
