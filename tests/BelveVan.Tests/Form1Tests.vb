@@ -21,6 +21,10 @@ Public Class Form1Tests
     Dim pdfsBefore As Integer
 
     Sub New()
+        ' xunit runs each test on a pool thread of its own. Mono's WindowsFormsSynchronizationContext,
+        ' installed by the first form, then left the ticket service's reply waiting for a minute
+        ' now and then; the program itself runs on one thread.
+        WindowsFormsSynchronizationContext.AutoInstall = False
         Directory.CreateDirectory(folder)
         Directory.SetCurrentDirectory(folder)
         Directory.CreateDirectory(pdfFolder)
