@@ -265,6 +265,7 @@ Public Class Form1
                     lblVoornaam.Visible = True
                     If blnPrintall = True Then
                         btnPrintALL.Visible = True
+                        btnPrintALL.Enabled = True
                     Else
                         btnPrintALL.Visible = False
                     End If
@@ -281,6 +282,7 @@ Public Class Form1
                 If btnPrint6.Visible Then btnPrint6.Enabled = True
                 If btnPrint7.Visible Then btnPrint7.Enabled = True
                 btnPrintALL.Visible = True
+                btnPrintALL.Enabled = True
                 txtFamily.Text = ""
                 logadd("admin mode geactiveerd!")
                 l.Log("admin mode geactiveerd!")

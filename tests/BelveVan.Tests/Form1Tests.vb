@@ -130,9 +130,11 @@ Public Class Form1Tests
     <Fact>
     Sub PrintAllPrintsEveryVisibleRow()
         Start(False)
+        Scan("7100000001")
+        f.btnPrint1.PerformClick()
         Scan("7100000002")
         f.btnPrintALL.PerformClick()
-        AssertPrinted(3)
+        AssertPrinted(4)
         Assert.Empty(messages)
         Assert.All({f.btnPrint1, f.btnPrint2, f.btnPrint3}, Sub(o) Assert.True(o.Text = "PRINTED!" AndAlso Not o.Enabled))
         Assert.False(f.btnPrint4.Visible)
@@ -169,10 +171,12 @@ Public Class Form1Tests
         File.WriteAllText("2log" & today & ".txt", "1/1/2026 10:00:00=7100000002|Piet Janssens|geprint!" & vbLf)
         Start(False)
         Scan("7100000002")
+        f.btnPrint2.PerformClick()
+        AssertPrinted(1)
         f.txtFamily.Text = "admin"
         Assert.True(f.btnPrint1.Enabled)
         Assert.False(f.btnPrint4.Enabled AndAlso f.btnPrint4.Visible)
-        Assert.True(f.btnPrintALL.Visible)
+        Assert.True(f.btnPrintALL.Visible AndAlso f.btnPrintALL.Enabled)
         Assert.Equal("admin mode geactiveerd!", f.txtLog.Lines(0))
         Assert.EndsWith("|admin mode geactiveerd!", File.ReadAllLines("log.txt").Last())
     End Sub
