@@ -21,9 +21,9 @@ Public Class Form1Tests
     Dim pdfsBefore As Integer
 
     Sub New()
-        ' xunit runs each test on a pool thread of its own. Mono's WindowsFormsSynchronizationContext,
-        ' installed by the first form, then left the ticket service's reply waiting for a minute
-        ' now and then; the program itself runs on one thread.
+        ' Mono's WindowsFormsSynchronizationContext, installed by the first form, leaves the ticket
+        ' service's reply waiting for a minute now and then; the program turns it off in
+        ' My.Application, which the tests pass by, as they make Form1 directly.
         WindowsFormsSynchronizationContext.AutoInstall = False
         Directory.CreateDirectory(folder)
         Directory.SetCurrentDirectory(folder)
