@@ -633,7 +633,7 @@ Public Class Form1
 
         Else
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, txtFamily.Text & "1")
+            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, intFamily & "1")
             logadd(txtVoornaam1.Text & " " & txtNaam1.Text & " geprint!")
             l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
 
@@ -646,7 +646,7 @@ Public Class Form1
 
     Private Sub btnPrint2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint2.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, txtFamily.Text & "2")
+        p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, intFamily & "2")
         logadd(txtVoornaam2.Text & " " & txtNaam2.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
 
@@ -658,7 +658,7 @@ Public Class Form1
 
     Private Sub btnPrint3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint3.Click
         Dim p As New PrintBandje
-        p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, txtFamily.Text & "3")
+        p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
         logadd(txtvoornaam3.Text & " " & txtNaam3.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtvoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
 
@@ -670,7 +670,7 @@ Public Class Form1
 
     Private Sub btnPrint4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint4.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, txtFamily.Text & "4")
+        p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, intFamily & "4")
         logadd(txtVoornaam4.Text & " " & txtNaam4.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
         btnPrint4.Text = "PRINTED!"
@@ -682,7 +682,7 @@ Public Class Form1
 
     Private Sub btnPrint5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint5.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, txtFamily.Text & "5")
+        p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, intFamily & "5")
         logadd(txtVoornaam5.Text & " " & txtNaam5.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
         btnPrint5.Text = "PRINTED!"
@@ -693,7 +693,7 @@ Public Class Form1
 
     Private Sub btnPrint6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint6.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, txtFamily.Text & "6")
+        p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, intFamily & "6")
         logadd(txtVoornaam6.Text & " " & txtNaam6.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
         btnPrint6.Text = "PRINTED!"
@@ -703,7 +703,7 @@ Public Class Form1
     End Sub
     Private Sub btnPrint7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint7.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, txtFamily.Text & "7")
+        p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, intFamily & "7")
         logadd(txtVoornaam7.Text & " " & txtNaam7.Text & " geprint!")
         l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
         btnPrint7.Text = "PRINTED!"
@@ -715,45 +715,45 @@ Public Class Form1
     Private Sub btnPrintALL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintALL.Click
         If btnPrint1.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, txtFamily.Text & "1")
+            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, intFamily & "1")
 
             btnPrint1.Text = "PRINTED!"
             btnPrint1.Enabled = False
         End If
         If btnPrint2.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, txtFamily.Text & "2")
+            p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, intFamily & "2")
 
             btnPrint2.Text = "PRINTED!"
             btnPrint2.Enabled = False
         End If
         If btnPrint3.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, txtFamily.Text & "3")
+            p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
             btnPrint3.Text = "PRINTED!"
             btnPrint3.Enabled = False
         End If
         If btnPrint4.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, txtFamily.Text & "4")
+            p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, intFamily & "4")
             btnPrint4.Text = "PRINTED!"
             btnPrint4.Enabled = False
         End If
         If btnPrint5.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, txtFamily.Text & "5")
+            p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, intFamily & "5")
             btnPrint5.Text = "PRINTED!"
             btnPrint5.Enabled = False
         End If
         If btnPrint6.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, txtFamily.Text & "6")
+            p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, intFamily & "6")
             btnPrint6.Text = "PRINTED!"
             btnPrint6.Enabled = False
         End If
         If btnPrint7.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, txtFamily.Text & "7")
+            p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, intFamily & "7")
             btnPrint7.Text = "PRINTED!"
             btnPrint7.Enabled = False
         End If

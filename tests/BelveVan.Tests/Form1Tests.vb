@@ -18,7 +18,7 @@ Public Class Form1Tests
     ReadOnly messages As New List(Of String)
     ReadOnly closer As New Timer With {.Interval = 100}
     Dim f As Form1
-    Dim pdfsBefore As Integer
+    Dim pdfsBefore As String()
 
     Sub New()
         ' Mono's WindowsFormsSynchronizationContext, installed by the first form, leaves the ticket
@@ -28,7 +28,7 @@ Public Class Form1Tests
         Directory.CreateDirectory(folder)
         Directory.SetCurrentDirectory(folder)
         Directory.CreateDirectory(pdfFolder)
-        pdfsBefore = Directory.GetFiles(pdfFolder).Length
+        pdfsBefore = Directory.GetFiles(pdfFolder)
         AddHandler closer.Tick, AddressOf CloseMessageBoxes
     End Sub
 
@@ -57,11 +57,24 @@ Public Class Form1Tests
 
     Private Sub AssertPrinted(pages As Integer)
         Dim deadline As Date = Now.AddSeconds(30)
-        While Directory.GetFiles(pdfFolder).Length < pdfsBefore + pages AndAlso Now < deadline
+        While Directory.GetFiles(pdfFolder).Length < pdfsBefore.Length + pages AndAlso Now < deadline
             Threading.Thread.Sleep(200)
         End While
-        Assert.Equal(pdfsBefore + pages, Directory.GetFiles(pdfFolder).Length)
+        Assert.Equal(pdfsBefore.Length + pages, Directory.GetFiles(pdfFolder).Length)
     End Sub
+
+    ' The text (pdftotext) of each page printed since the test began, once cups-pdf has finished it.
+    Private Function PrintedTexts() As String()
+        Return Directory.GetFiles(pdfFolder).Except(pdfsBefore).Select(
+            Function(pdf)
+                Dim deadline As Date = Now.AddSeconds(30)
+                While Not File.ReadAllText(pdf).TrimEnd().EndsWith("%%EOF") AndAlso Now < deadline
+                    Threading.Thread.Sleep(200)
+                End While
+                Dim info As New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Return Process.Start(info).StandardOutput.ReadToEnd()
+            End Function).ToArray()
+    End Function
 
     Private Sub Scan(barcode As String)
         If f.ToegangToolStripMenuItem.Visible Then
@@ -125,6 +138,7 @@ Public Class Form1Tests
         Assert.True(f.btnPrint1.Enabled)
         Assert.Equal("Els Janssens geprint!", f.txtLog.Lines(0))
         Assert.EndsWith("=7100000002|Els Janssens|geprint!", Assert.Single(LogLines(2)))
+        Assert.Contains("71000000022", Assert.Single(PrintedTexts()))
     End Sub
 
     <Fact>
