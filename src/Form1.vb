@@ -716,6 +716,8 @@ Public Class Form1
         If btnPrint1.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, intFamily & "1")
+            logadd(txtVoornaam1.Text & " " & txtNaam1.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
 
             btnPrint1.Text = "PRINTED!"
             btnPrint1.Enabled = False
@@ -723,6 +725,8 @@ Public Class Form1
         If btnPrint2.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, intFamily & "2")
+            logadd(txtVoornaam2.Text & " " & txtNaam2.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
 
             btnPrint2.Text = "PRINTED!"
             btnPrint2.Enabled = False
@@ -730,30 +734,40 @@ Public Class Form1
         If btnPrint3.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
+            logadd(txtvoornaam3.Text & " " & txtNaam3.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtvoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
             btnPrint3.Text = "PRINTED!"
             btnPrint3.Enabled = False
         End If
         If btnPrint4.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, intFamily & "4")
+            logadd(txtVoornaam4.Text & " " & txtNaam4.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
             btnPrint4.Text = "PRINTED!"
             btnPrint4.Enabled = False
         End If
         If btnPrint5.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, intFamily & "5")
+            logadd(txtVoornaam5.Text & " " & txtNaam5.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
             btnPrint5.Text = "PRINTED!"
             btnPrint5.Enabled = False
         End If
         If btnPrint6.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, intFamily & "6")
+            logadd(txtVoornaam6.Text & " " & txtNaam6.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
             btnPrint6.Text = "PRINTED!"
             btnPrint6.Enabled = False
         End If
         If btnPrint7.Visible Then
             Dim p As New PrintBandje
             p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, intFamily & "7")
+            logadd(txtVoornaam7.Text & " " & txtNaam7.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
             btnPrint7.Text = "PRINTED!"
             btnPrint7.Enabled = False
         End If
