@@ -788,7 +788,7 @@ Public Class Form1
 
     Sub MakeListBandjesTODAY()
         Dim strtoday As String
-        strtoday = Now.Year & Now.Month & Now.Day
+        strtoday = Now.ToString("yyyyMMdd")
         Dim log As New FileStream("2log" & strtoday & ".txt", FileMode.OpenOrCreate)
         Dim log_reader As New StreamReader(log)
 
@@ -819,7 +819,7 @@ Public Class Form1
 
     Sub MakeListABOTODAY()
         Dim strtoday As String
-        strtoday = Now.Year & Now.Month & Now.Day
+        strtoday = Now.ToString("yyyyMMdd")
         Dim log As New FileStream("1log" & strtoday & ".txt", FileMode.OpenOrCreate)
         Dim log_reader As New StreamReader(log)
 

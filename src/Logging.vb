@@ -18,9 +18,9 @@ Public Class Logging
     End Sub
     Sub Log(strText As String, i As Integer)
         Try
-            ' The file name is i, "log", then year, month and day digits, giving one file per
-            ' prefix per day.
-            Dim datum As String = Now.Year & Now.Month & Now.Day
+            ' The file name is i, "log", then the date as yyyyMMdd (zero-padded, so no two days
+            ' share a name), giving one file per prefix per day.
+            Dim datum As String = Now.ToString("yyyyMMdd")
             Dim fileOutStream As FileStream = New FileStream(i & "log" & datum & ".txt", FileMode.OpenOrCreate)
             Dim writer As StreamWriter = New StreamWriter(fileOutStream)
             writer.BaseStream.Seek(0, SeekOrigin.[End])

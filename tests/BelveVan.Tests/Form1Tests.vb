@@ -14,7 +14,7 @@ Public Class Form1Tests
     ReadOnly folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     ReadOnly startFolder As String = Directory.GetCurrentDirectory()
     ReadOnly pdfFolder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-    ReadOnly today As String = Now.Year & Now.Month & Now.Day
+    ReadOnly today As String = Now.ToString("yyyyMMdd")
     ReadOnly messages As New List(Of String)
     ReadOnly closer As New Timer With {.Interval = 100}
     Dim f As Form1
