@@ -93,185 +93,190 @@ Public Class Form1
                 btnClear.Visible = False
                 lblInfo.Text = "zoeken naar familieleden..."
                 Me.Refresh()
-                Dim x As String
-                Dim client As New ServiceReference1.Service1SoapClient
-                x = (client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8)))
-                If x = "0" Then
-                    MessageBox.Show("kan niets terugvinden met het nummer " & txtFamily.Text)
-                Else
-                    clearfields()
-                    MakeListBandjesTODAY()
-                    blnPrintall = True
-                    Dim parts() As String = x.Split("=")
-                    Dim Lines() As String = parts(1).Split("|")
-                    Dim strFname As String
-                    Dim strLName As String
-                    Dim strFname2 As String
-                    Dim strLName2 As String
-                    Dim strFname3 As String
-                    Dim strLName3 As String
-                    Dim strFname4 As String
-                    Dim strLName4 As String
-                    Dim strFname5 As String
-                    Dim strLName5 As String
-                    Dim strFname6 As String
-                    Dim strLName6 As String
-                    Dim strFname7 As String
-                    Dim strLName7 As String
-
-                    For intETicket = 1 To Lines.Count - 1
-                        If intETicket = 1 Then
-                            'on our list?
-                            strFname = Lines(intETicket - 1).Split("_")(0)
-                            strLName = Lines(intETicket - 1).Split("_")(1)
-
-                            txtVoornaam1.Visible = True
-                            txtVoornaam1.Text = strFname
-                            txtNaam1.Visible = True
-                            txtNaam1.Text = strLName
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname & " " & strLName & "|geprint!") Then
-                                btnPrint1.Visible = True
-                                btnPrint1.Enabled = False
-
-                                btnPrint1.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint1.Visible = True
-                                btnPrint1.Enabled = True
-                                btnPrint1.Text = "PRINT"
-                            End If
-
-                        End If
-                        If intETicket = 2 Then
-                            strFname2 = Lines(intETicket - 1).Split("_")(0)
-                            strLName2 = Lines(intETicket - 1).Split("_")(1)
-                            txtVoornaam2.Visible = True
-                            txtVoornaam2.Text = strFname2
-                            txtNaam2.Visible = True
-                            txtNaam2.Text = strLName2
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
-                                btnPrint2.Visible = True
-                                btnPrint2.Enabled = False
-
-                                btnPrint2.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint2.Visible = True
-                                btnPrint2.Enabled = True
-
-                                btnPrint2.Text = "PRINT"
-                            End If
-
-                        End If
-                        If intETicket = 3 Then
-                            strFname3 = Lines(intETicket - 1).Split("_")(0)
-                            strLName3 = Lines(intETicket - 1).Split("_")(1)
-                            txtvoornaam3.Visible = True
-                            txtvoornaam3.Text = strFname3
-                            txtNaam3.Visible = True
-                            txtNaam3.Text = strLName3
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
-                                btnPrint3.Visible = True
-                                btnPrint3.Enabled = False
-
-                                btnPrint3.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint3.Visible = True
-                                btnPrint3.Enabled = True
-
-                                btnPrint3.Text = "PRINT"
-                            End If
-
-                        End If
-                        If intETicket = 4 Then
-                            strFname4 = Lines(intETicket - 1).Split("_")(0)
-                            strLName4 = Lines(intETicket - 1).Split("_")(1)
-                            txtVoornaam4.Visible = True
-                            txtVoornaam4.Text = strFname4
-                            txtNaam4.Visible = True
-                            txtNaam4.Text = strLName4
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
-                                btnPrint4.Visible = True
-                                btnPrint4.Enabled = False
-                                btnPrint4.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint4.Visible = True
-                                btnPrint4.Enabled = True
-
-                                btnPrint4.Text = "PRINT"
-                            End If
-
-                        End If
-                        If intETicket = 5 Then
-                            strFname5 = Lines(intETicket - 1).Split("_")(0)
-                            strLName5 = Lines(intETicket - 1).Split("_")(1)
-                            txtVoornaam5.Visible = True
-                            txtVoornaam5.Text = strFname5
-                            txtNaam5.Visible = True
-                            txtNaam5.Text = strLName5
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
-                                btnPrint5.Visible = True
-                                btnPrint5.Enabled = False
-                                btnPrint5.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint5.Visible = True
-                                btnPrint5.Enabled = True
-                                btnPrint5.Text = "PRINT"
-                            End If
-
-                        End If
-                        If intETicket = 6 Then
-                            strFname6 = Lines(intETicket - 1).Split("_")(0)
-                            strLName6 = Lines(intETicket - 1).Split("_")(1)
-                            txtVoornaam6.Visible = True
-                            txtVoornaam6.Text = strFname6
-                            txtNaam6.Visible = True
-                            txtNaam6.Text = strLName6
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
-                                btnPrint6.Visible = True
-                                btnPrint6.Enabled = False
-                                btnPrint6.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint6.Visible = True
-                                btnPrint6.Enabled = True
-
-                                btnPrint6.Text = "PRINT"
-                            End If
-                        End If
-                        If intETicket = 7 Then
-                            strFname7 = Lines(intETicket - 1).Split("_")(0)
-                            strLName7 = Lines(intETicket - 1).Split("_")(1)
-                            txtVoornaam7.Visible = True
-                            txtVoornaam7.Text = strFname7
-                            txtNaam7.Visible = True
-                            txtNaam7.Text = strLName7
-                            If bandjeslist.Contains(intFamily.ToString & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
-                                btnPrint7.Visible = True
-                                btnPrint7.Enabled = False
-                                btnPrint7.Text = "PRINTED!"
-                                blnPrintall = False
-                            Else
-                                btnPrint7.Visible = True
-                                btnPrint7.Enabled = True
-                                btnPrint7.Text = "PRINT"
-                            End If
-                        End If
-                    Next
-                    lblNaam.Visible = True
-                    lblVoornaam.Visible = True
-                    If blnPrintall = True Then
-                        btnPrintALL.Visible = True
-                        btnPrintALL.Enabled = True
+                Try
+                    Dim x As String
+                    Dim client As New ServiceReference1.Service1SoapClient
+                    x = (client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8)))
+                    If x = "0" Then
+                        MessageBox.Show("kan niets terugvinden met het nummer " & txtFamily.Text)
                     Else
-                        btnPrintALL.Visible = False
-                    End If
+                        clearfields()
+                        MakeListBandjesTODAY()
+                        blnPrintall = True
+                        Dim parts() As String = x.Split("=")
+                        Dim Lines() As String = parts(1).Split("|")
+                        Dim strFname As String
+                        Dim strLName As String
+                        Dim strFname2 As String
+                        Dim strLName2 As String
+                        Dim strFname3 As String
+                        Dim strLName3 As String
+                        Dim strFname4 As String
+                        Dim strLName4 As String
+                        Dim strFname5 As String
+                        Dim strLName5 As String
+                        Dim strFname6 As String
+                        Dim strLName6 As String
+                        Dim strFname7 As String
+                        Dim strLName7 As String
 
-                    lblInfo.Text = "Print de nodige bandjes van de familie"
-                End If
+                        For intETicket = 1 To Lines.Count - 1
+                            If intETicket = 1 Then
+                                'on our list?
+                                strFname = Lines(intETicket - 1).Split("_")(0)
+                                strLName = Lines(intETicket - 1).Split("_")(1)
+
+                                txtVoornaam1.Visible = True
+                                txtVoornaam1.Text = strFname
+                                txtNaam1.Visible = True
+                                txtNaam1.Text = strLName
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname & " " & strLName & "|geprint!") Then
+                                    btnPrint1.Visible = True
+                                    btnPrint1.Enabled = False
+
+                                    btnPrint1.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint1.Visible = True
+                                    btnPrint1.Enabled = True
+                                    btnPrint1.Text = "PRINT"
+                                End If
+
+                            End If
+                            If intETicket = 2 Then
+                                strFname2 = Lines(intETicket - 1).Split("_")(0)
+                                strLName2 = Lines(intETicket - 1).Split("_")(1)
+                                txtVoornaam2.Visible = True
+                                txtVoornaam2.Text = strFname2
+                                txtNaam2.Visible = True
+                                txtNaam2.Text = strLName2
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
+                                    btnPrint2.Visible = True
+                                    btnPrint2.Enabled = False
+
+                                    btnPrint2.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint2.Visible = True
+                                    btnPrint2.Enabled = True
+
+                                    btnPrint2.Text = "PRINT"
+                                End If
+
+                            End If
+                            If intETicket = 3 Then
+                                strFname3 = Lines(intETicket - 1).Split("_")(0)
+                                strLName3 = Lines(intETicket - 1).Split("_")(1)
+                                txtvoornaam3.Visible = True
+                                txtvoornaam3.Text = strFname3
+                                txtNaam3.Visible = True
+                                txtNaam3.Text = strLName3
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
+                                    btnPrint3.Visible = True
+                                    btnPrint3.Enabled = False
+
+                                    btnPrint3.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint3.Visible = True
+                                    btnPrint3.Enabled = True
+
+                                    btnPrint3.Text = "PRINT"
+                                End If
+
+                            End If
+                            If intETicket = 4 Then
+                                strFname4 = Lines(intETicket - 1).Split("_")(0)
+                                strLName4 = Lines(intETicket - 1).Split("_")(1)
+                                txtVoornaam4.Visible = True
+                                txtVoornaam4.Text = strFname4
+                                txtNaam4.Visible = True
+                                txtNaam4.Text = strLName4
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
+                                    btnPrint4.Visible = True
+                                    btnPrint4.Enabled = False
+                                    btnPrint4.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint4.Visible = True
+                                    btnPrint4.Enabled = True
+
+                                    btnPrint4.Text = "PRINT"
+                                End If
+
+                            End If
+                            If intETicket = 5 Then
+                                strFname5 = Lines(intETicket - 1).Split("_")(0)
+                                strLName5 = Lines(intETicket - 1).Split("_")(1)
+                                txtVoornaam5.Visible = True
+                                txtVoornaam5.Text = strFname5
+                                txtNaam5.Visible = True
+                                txtNaam5.Text = strLName5
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
+                                    btnPrint5.Visible = True
+                                    btnPrint5.Enabled = False
+                                    btnPrint5.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint5.Visible = True
+                                    btnPrint5.Enabled = True
+                                    btnPrint5.Text = "PRINT"
+                                End If
+
+                            End If
+                            If intETicket = 6 Then
+                                strFname6 = Lines(intETicket - 1).Split("_")(0)
+                                strLName6 = Lines(intETicket - 1).Split("_")(1)
+                                txtVoornaam6.Visible = True
+                                txtVoornaam6.Text = strFname6
+                                txtNaam6.Visible = True
+                                txtNaam6.Text = strLName6
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
+                                    btnPrint6.Visible = True
+                                    btnPrint6.Enabled = False
+                                    btnPrint6.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint6.Visible = True
+                                    btnPrint6.Enabled = True
+
+                                    btnPrint6.Text = "PRINT"
+                                End If
+                            End If
+                            If intETicket = 7 Then
+                                strFname7 = Lines(intETicket - 1).Split("_")(0)
+                                strLName7 = Lines(intETicket - 1).Split("_")(1)
+                                txtVoornaam7.Visible = True
+                                txtVoornaam7.Text = strFname7
+                                txtNaam7.Visible = True
+                                txtNaam7.Text = strLName7
+                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
+                                    btnPrint7.Visible = True
+                                    btnPrint7.Enabled = False
+                                    btnPrint7.Text = "PRINTED!"
+                                    blnPrintall = False
+                                Else
+                                    btnPrint7.Visible = True
+                                    btnPrint7.Enabled = True
+                                    btnPrint7.Text = "PRINT"
+                                End If
+                            End If
+                        Next
+                        lblNaam.Visible = True
+                        lblVoornaam.Visible = True
+                        If blnPrintall = True Then
+                            btnPrintALL.Visible = True
+                            btnPrintALL.Enabled = True
+                        Else
+                            btnPrintALL.Visible = False
+                        End If
+
+                        lblInfo.Text = "Print de nodige bandjes van de familie"
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show(ex.Message)
+                    l.Log(ex.Message)
+                End Try
                 txtFamily.Text = ""
             ElseIf txtFamily.Text = "admin" Then
                 If btnPrint1.Visible Then btnPrint1.Enabled = True

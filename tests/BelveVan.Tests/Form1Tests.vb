@@ -235,6 +235,26 @@ Public Class Form1Tests
         Assert.Equal("", f.txtLog.Text)
     End Sub
 
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Sub UnreachableServiceIsReported(abo As Boolean)
+        ' Each new client reads its endpoint from the loaded config, which Mono lets the test change:
+        ' port 1, where nothing listens.
+        Dim endpoint As ServiceModel.Configuration.ChannelEndpointElement = CType(Configuration.ConfigurationManager.GetSection("system.serviceModel/client"), ServiceModel.Configuration.ClientSection).Endpoints(0)
+        Dim address As Uri = endpoint.Address
+        endpoint.Address = New Uri("http://localhost:1/Service1.asmx")
+        Try
+            Start(abo)
+            Scan("7100000002")
+        Finally
+            endpoint.Address = address
+        End Try
+        Assert.Single(messages)
+        Assert.False(f.btnPrint1.Visible)
+        Assert.Equal("", f.txtLog.Text)
+    End Sub
+
     <Fact>
     Sub SubscriptionsAlreadyPrintedAreNotPrintedAgain()
         Start(True)
