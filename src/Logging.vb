@@ -31,7 +31,7 @@ Public Class Logging
             ' The entry is also copied to log.txt, tagged with the daily file's name.
             Log(i & "log" & datum & "|" & strText)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -45,7 +45,7 @@ Public Class Logging
             writer.Close()
             fileOutStream.Close()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
