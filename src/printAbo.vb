@@ -62,5 +62,9 @@ Public Class PrintAbo
         G.DrawString(barcode, f, Brushes.Black, 70, 270)
         G.DrawRectangle(Pens.Black, r)
         G.DrawRectangle(Pens.Black, rb)
+        f.Dispose()
+        Fbc.Dispose()
+        z.Dispose()
+        Strfor.Dispose()
     End Sub
 End Class

@@ -38,5 +38,6 @@ Public Class PrintBandje
         e.Graphics.DrawString(naam.ToUpper, f, Brushes.Black, 10, 10)
         e.Graphics.DrawImage(QRcode, 10, 40)
         e.Graphics.DrawString(barcode, f, Brushes.Black, 80, 60)
+        f.Dispose()
     End Sub
 End Class
