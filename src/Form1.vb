@@ -27,6 +27,7 @@ Public Class Form1
             blnClose = False
 
             gresult = client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8))
+            client.Close()
             If gresult(0) = "$" Then
                 MessageBox.Show("abonnementen reeds afgedrukt!")
 
@@ -97,6 +98,7 @@ Public Class Form1
                     Dim x As String
                     Dim client As New ServiceReference1.Service1SoapClient
                     x = (client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8)))
+                    client.Close()
                     If x = "0" Then
                         MessageBox.Show("kan niets terugvinden met het nummer " & txtFamily.Text)
                     Else
@@ -572,12 +574,13 @@ Public Class Form1
     End Sub
 
     Private Sub btnAdd5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd5.Click
-
+        If btnPrint7.Visible = True Then Exit Sub
         If btnPrint6.Visible Then
             txtVoornaam6.Text = ""
             txtVoornaam6.Visible = False
             txtNaam6.Text = ""
             txtNaam6.Visible = False
+            btnAdd6.Visible = False
             btnPrint6.Visible = False
             btnAdd5.ForeColor = Color.Green
             btnAdd5.Text = "+"
