@@ -779,6 +779,7 @@ Public Class Form1
             btnPrint7.Text = "PRINTED!"
             btnPrint7.Enabled = False
         End If
+        btnPrintALL.Enabled = False
     End Sub
 
     Private Sub EXITToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EXITToolStripMenuItem1.Click

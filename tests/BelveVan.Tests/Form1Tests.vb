@@ -152,6 +152,7 @@ Public Class Form1Tests
         Assert.Empty(messages)
         Assert.All({f.btnPrint1, f.btnPrint2, f.btnPrint3}, Sub(o) Assert.True(o.Text = "PRINTED!" AndAlso Not o.Enabled))
         Assert.False(f.btnPrint4.Visible)
+        Assert.False(f.btnPrintALL.Enabled)
         Assert.Equal({"Jan Peeters", "Piet Janssens", "Els Janssens", "Tom Janssens"}, LogLines(2).Select(Function(o) o.Split("|"c)(1)))
         Assert.All(LogLines(2).Skip(1), Sub(o) Assert.Contains("=7100000002|", o))
         Assert.Equal("Tom Janssens geprint!", f.txtLog.Lines(0))
