@@ -59,9 +59,9 @@ Partial Class Form1
         Me.txtvoornaam3 = New System.Windows.Forms.TextBox()
         Me.txtVoornaam2 = New System.Windows.Forms.TextBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AbonnementenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NieuwABOToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PrintABOToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.PrintABOToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.EXITToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToegangToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NieuwToegangToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -447,31 +447,31 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToegangToolStripMenuItem, Me.StatsToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AbonnementenToolStripMenuItem, Me.ToegangToolStripMenuItem, Me.StatsToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(836, 24)
         Me.MenuStrip1.TabIndex = 4
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'ToolStripMenuItem1
+        'AbonnementenToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrintABOToolStripMenuItem, Me.PrintABOToolStripMenuItem1, Me.SearchABOToolStripMenuItem, Me.EXITToolStripMenuItem})
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(102, 20)
-        Me.ToolStripMenuItem1.Text = "Abonnementen"
+        Me.AbonnementenToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NieuwABOToolStripMenuItem, Me.PrintABOToolStripMenuItem, Me.SearchABOToolStripMenuItem, Me.EXITToolStripMenuItem})
+        Me.AbonnementenToolStripMenuItem.Name = "AbonnementenToolStripMenuItem"
+        Me.AbonnementenToolStripMenuItem.Size = New System.Drawing.Size(102, 20)
+        Me.AbonnementenToolStripMenuItem.Text = "Abonnementen"
+        '
+        'NieuwABOToolStripMenuItem
+        '
+        Me.NieuwABOToolStripMenuItem.Name = "NieuwABOToolStripMenuItem"
+        Me.NieuwABOToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.NieuwABOToolStripMenuItem.Text = "Nieuw ABO"
         '
         'PrintABOToolStripMenuItem
         '
         Me.PrintABOToolStripMenuItem.Name = "PrintABOToolStripMenuItem"
         Me.PrintABOToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.PrintABOToolStripMenuItem.Text = "Nieuw ABO"
-        '
-        'PrintABOToolStripMenuItem1
-        '
-        Me.PrintABOToolStripMenuItem1.Name = "PrintABOToolStripMenuItem1"
-        Me.PrintABOToolStripMenuItem1.Size = New System.Drawing.Size(152, 22)
-        Me.PrintABOToolStripMenuItem1.Text = "Print ABO"
+        Me.PrintABOToolStripMenuItem.Text = "Print ABO"
         '
         'EXITToolStripMenuItem
         '
@@ -569,9 +569,9 @@ Partial Class Form1
     Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents grpNewAbo As System.Windows.Forms.GroupBox
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbonnementenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NieuwABOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintABOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintABOToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EXITToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToegangToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NieuwToegangToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

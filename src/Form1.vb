@@ -308,7 +308,7 @@ Public Class Form1
     End Sub
 
 
-    Private Sub PrintABOToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintABOToolStripMenuItem1.Click
+    Private Sub PrintABOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintABOToolStripMenuItem.Click
         clearfields()
         grpNewAbo.Visible = True
         lblInfo.Text = "Gelieve een abonnement te scannen"
@@ -371,14 +371,14 @@ Public Class Form1
         lblInfo.Text = "Welkom bij BelveVan!"
         grpNewAbo.Visible = False
         If File.Exists("abo.txt") Then
-            ToolStripMenuItem1.Visible = True
+            AbonnementenToolStripMenuItem.Visible = True
             ToegangToolStripMenuItem.Visible = False
             blnAbo = True
             newBandje = False
             'abonnementen
         Else
             'print
-            ToolStripMenuItem1.Visible = False
+            AbonnementenToolStripMenuItem.Visible = False
             ToegangToolStripMenuItem.Visible = True
 
             blnAbo = False
@@ -617,7 +617,7 @@ Public Class Form1
         End If
 
     End Sub
-    Private Sub PrintABOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintABOToolStripMenuItem.Click
+    Private Sub NieuwABOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NieuwABOToolStripMenuItem.Click
         Dim url As String
         url = "http://shop.zetes.be/stepfactory.aspx?agnt=YOUR_AGENT_ID"
         System.Diagnostics.Process.Start(url)
@@ -791,7 +791,7 @@ Public Class Form1
         txtFamily.Focus()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub AbonnementenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AbonnementenToolStripMenuItem.Click
 
     End Sub
 

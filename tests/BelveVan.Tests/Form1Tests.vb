@@ -80,7 +80,7 @@ Public Class Form1Tests
         If f.ToegangToolStripMenuItem.Visible Then
             f.PrintFamilieToolStripMenuItem.PerformClick()
         Else
-            f.PrintABOToolStripMenuItem1.PerformClick()
+            f.PrintABOToolStripMenuItem.PerformClick()
         End If
         f.txtFamily.Text = barcode
     End Sub
@@ -95,7 +95,7 @@ Public Class Form1Tests
     Sub StartShowsTheMenuOfItsMode(abo As Boolean)
         Start(abo)
         Assert.Equal("Welkom bij BelveVan!", f.lblInfo.Text)
-        Assert.Equal(abo, f.ToolStripMenuItem1.Visible)
+        Assert.Equal(abo, f.AbonnementenToolStripMenuItem.Visible)
         Assert.Equal(Not abo, f.ToegangToolStripMenuItem.Visible)
         Assert.True(f.StatsToolStripMenuItem.Visible)
     End Sub
