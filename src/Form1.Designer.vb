@@ -56,7 +56,7 @@ Partial Class Form1
         Me.txtVoornaam6 = New System.Windows.Forms.TextBox()
         Me.txtVoornaam5 = New System.Windows.Forms.TextBox()
         Me.txtVoornaam4 = New System.Windows.Forms.TextBox()
-        Me.txtvoornaam3 = New System.Windows.Forms.TextBox()
+        Me.txtVoornaam3 = New System.Windows.Forms.TextBox()
         Me.txtVoornaam2 = New System.Windows.Forms.TextBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.AbonnementenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -136,7 +136,7 @@ Partial Class Form1
         Me.grpNewAbo.Controls.Add(Me.txtVoornaam6)
         Me.grpNewAbo.Controls.Add(Me.txtVoornaam5)
         Me.grpNewAbo.Controls.Add(Me.txtVoornaam4)
-        Me.grpNewAbo.Controls.Add(Me.txtvoornaam3)
+        Me.grpNewAbo.Controls.Add(Me.txtVoornaam3)
         Me.grpNewAbo.Controls.Add(Me.txtVoornaam2)
         Me.grpNewAbo.Controls.Add(Me.txtVoornaam1)
         Me.grpNewAbo.Controls.Add(Me.btnAboAdd)
@@ -427,14 +427,14 @@ Partial Class Form1
         Me.txtVoornaam4.TabIndex = 4
         Me.txtVoornaam4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
-        'txtvoornaam3
+        'txtVoornaam3
         '
-        Me.txtvoornaam3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtvoornaam3.Location = New System.Drawing.Point(219, 157)
-        Me.txtvoornaam3.Name = "txtvoornaam3"
-        Me.txtvoornaam3.Size = New System.Drawing.Size(184, 26)
-        Me.txtvoornaam3.TabIndex = 3
-        Me.txtvoornaam3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        Me.txtVoornaam3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtVoornaam3.Location = New System.Drawing.Point(219, 157)
+        Me.txtVoornaam3.Name = "txtVoornaam3"
+        Me.txtVoornaam3.Size = New System.Drawing.Size(184, 26)
+        Me.txtVoornaam3.TabIndex = 3
+        Me.txtVoornaam3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
         '
         'txtVoornaam2
         '
@@ -592,7 +592,7 @@ Partial Class Form1
     Friend WithEvents txtVoornaam6 As System.Windows.Forms.TextBox
     Friend WithEvents txtVoornaam5 As System.Windows.Forms.TextBox
     Friend WithEvents txtVoornaam4 As System.Windows.Forms.TextBox
-    Friend WithEvents txtvoornaam3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtVoornaam3 As System.Windows.Forms.TextBox
     Friend WithEvents txtVoornaam2 As System.Windows.Forms.TextBox
     Friend WithEvents txtFamily As System.Windows.Forms.TextBox
     Friend WithEvents btnPrintALL As System.Windows.Forms.Button

@@ -169,8 +169,8 @@ Public Class Form1
                             If intETicket = 3 Then
                                 strFname3 = Lines(intETicket - 1).Split("_")(0)
                                 strLName3 = Lines(intETicket - 1).Split("_")(1)
-                                txtvoornaam3.Visible = True
-                                txtvoornaam3.Text = strFname3
+                                txtVoornaam3.Visible = True
+                                txtVoornaam3.Text = strFname3
                                 txtNaam3.Visible = True
                                 txtNaam3.Text = strLName3
                                 If bandjeslist.Contains(intFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
@@ -325,7 +325,7 @@ Public Class Form1
         txtFamily.Focus()
         txtVoornaam1.Visible = False
         txtVoornaam2.Visible = False
-        txtvoornaam3.Visible = False
+        txtVoornaam3.Visible = False
         txtVoornaam4.Visible = False
         txtVoornaam5.Visible = False
         txtVoornaam6.Visible = False
@@ -407,7 +407,7 @@ Public Class Form1
     Sub clearfields()
         txtVoornaam1.Visible = False
         txtVoornaam2.Visible = False
-        txtvoornaam3.Visible = False
+        txtVoornaam3.Visible = False
         txtVoornaam4.Visible = False
         txtVoornaam5.Visible = False
         txtVoornaam6.Visible = False
@@ -459,7 +459,7 @@ Public Class Form1
         txtFamily.Text = ""
         txtVoornaam1.Text = ""
         txtVoornaam2.Text = ""
-        txtvoornaam3.Text = ""
+        txtVoornaam3.Text = ""
         txtVoornaam4.Text = ""
         txtVoornaam5.Text = ""
         txtVoornaam6.Text = ""
@@ -505,8 +505,8 @@ Public Class Form1
     Private Sub btnAdd2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd2.Click
         If btnPrint4.Visible = True Then Exit Sub
         If btnPrint3.Visible Then
-            txtvoornaam3.Text = ""
-            txtvoornaam3.Visible = False
+            txtVoornaam3.Text = ""
+            txtVoornaam3.Visible = False
             txtNaam3.Text = ""
             txtNaam3.Visible = False
             btnAdd3.Visible = False
@@ -516,7 +516,7 @@ Public Class Form1
             'remove btnAdd3
 
         Else
-            txtvoornaam3.Visible = True
+            txtVoornaam3.Visible = True
             txtNaam3.Visible = True
             btnAdd3.Visible = True
             btnPrint3.Visible = True
@@ -666,9 +666,9 @@ Public Class Form1
 
     Private Sub btnPrint3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint3.Click
         Dim p As New PrintBandje
-        p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
-        logadd(txtvoornaam3.Text & " " & txtNaam3.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtvoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
+        p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
+        logadd(txtVoornaam3.Text & " " & txtNaam3.Text & " geprint!")
+        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
 
         btnPrint3.Text = "PRINTED!"
         btnPrint3.Enabled = False
@@ -741,9 +741,9 @@ Public Class Form1
         End If
         If btnPrint3.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtvoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
-            logadd(txtvoornaam3.Text & " " & txtNaam3.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtvoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
+            p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
+            logadd(txtVoornaam3.Text & " " & txtNaam3.Text & " geprint!")
+            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
             btnPrint3.Text = "PRINTED!"
             btnPrint3.Enabled = False
         End If

@@ -117,7 +117,7 @@ Public Class Form1Tests
         Start(False)
         Scan("7100000003")
         Assert.Equal({"An", "Luc", "Sara", "Wout", "Nina", "Bart", "Lies"},
-                     {f.txtVoornaam1, f.txtVoornaam2, f.txtvoornaam3, f.txtVoornaam4, f.txtVoornaam5, f.txtVoornaam6, f.txtVoornaam7}.Select(Function(o) o.Text))
+                     {f.txtVoornaam1, f.txtVoornaam2, f.txtVoornaam3, f.txtVoornaam4, f.txtVoornaam5, f.txtVoornaam6, f.txtVoornaam7}.Select(Function(o) o.Text))
         Assert.All({f.txtNaam1, f.txtNaam7}, Sub(o) Assert.Equal("Maes", o.Text))
         Assert.All({f.btnPrint1, f.btnPrint2, f.btnPrint3, f.btnPrint4, f.btnPrint5, f.btnPrint6, f.btnPrint7},
                    Sub(o) Assert.True(o.Visible AndAlso o.Enabled AndAlso o.Text = "PRINT"))
