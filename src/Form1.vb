@@ -6,7 +6,7 @@ Public Class Form1
     Dim blnPrintall As Boolean
     Dim blnClose As Boolean 'voor alles om te printen
 
-    Dim intFamily As String '9 cijfers
+    Dim strFamily As String '10 cijfers
     Dim l As New Logging
 
     Dim bandjeslist As New List(Of String)
@@ -80,7 +80,7 @@ Public Class Form1
     Private Sub txtFamily_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFamily.TextChanged
         If blnAbo Then
             If Len(Trim(txtFamily.Text)) = 10 And Strings.Left(txtFamily.Text, 2) = "71" Then
-                intFamily = txtFamily.Text
+                strFamily = txtFamily.Text
                 printOnlineBadgeTicketing()
                 'check if printedtickets
             ElseIf Len(txtFamily.Text) > 9 Then
@@ -90,7 +90,7 @@ Public Class Form1
             End If
         Else
             If Len(txtFamily.Text) = 10 And Strings.Left(txtFamily.Text, 2) = "71" Then
-                intFamily = txtFamily.Text
+                strFamily = txtFamily.Text
                 btnClear.Visible = False
                 lblInfo.Text = "zoeken naar familieleden..."
                 Me.Refresh()
@@ -132,7 +132,7 @@ Public Class Form1
                                 txtVoornaam1.Text = strFname
                                 txtNaam1.Visible = True
                                 txtNaam1.Text = strLName
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname & " " & strLName & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname & " " & strLName & "|geprint!") Then
                                     btnPrint1.Visible = True
                                     btnPrint1.Enabled = False
 
@@ -152,7 +152,7 @@ Public Class Form1
                                 txtVoornaam2.Text = strFname2
                                 txtNaam2.Visible = True
                                 txtNaam2.Text = strLName2
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
                                     btnPrint2.Visible = True
                                     btnPrint2.Enabled = False
 
@@ -173,7 +173,7 @@ Public Class Form1
                                 txtVoornaam3.Text = strFname3
                                 txtNaam3.Visible = True
                                 txtNaam3.Text = strLName3
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
                                     btnPrint3.Visible = True
                                     btnPrint3.Enabled = False
 
@@ -194,7 +194,7 @@ Public Class Form1
                                 txtVoornaam4.Text = strFname4
                                 txtNaam4.Visible = True
                                 txtNaam4.Text = strLName4
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
                                     btnPrint4.Visible = True
                                     btnPrint4.Enabled = False
                                     btnPrint4.Text = "PRINTED!"
@@ -214,7 +214,7 @@ Public Class Form1
                                 txtVoornaam5.Text = strFname5
                                 txtNaam5.Visible = True
                                 txtNaam5.Text = strLName5
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
                                     btnPrint5.Visible = True
                                     btnPrint5.Enabled = False
                                     btnPrint5.Text = "PRINTED!"
@@ -233,7 +233,7 @@ Public Class Form1
                                 txtVoornaam6.Text = strFname6
                                 txtNaam6.Visible = True
                                 txtNaam6.Text = strLName6
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
                                     btnPrint6.Visible = True
                                     btnPrint6.Enabled = False
                                     btnPrint6.Text = "PRINTED!"
@@ -252,7 +252,7 @@ Public Class Form1
                                 txtVoornaam7.Text = strFname7
                                 txtNaam7.Visible = True
                                 txtNaam7.Text = strLName7
-                                If bandjeslist.Contains(intFamily.ToString & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
                                     btnPrint7.Visible = True
                                     btnPrint7.Enabled = False
                                     btnPrint7.Text = "PRINTED!"
@@ -641,9 +641,9 @@ Public Class Form1
 
         Else
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, intFamily & "1")
+            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, strFamily & "1")
             logadd(txtVoornaam1.Text & " " & txtNaam1.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
 
             btnPrint1.Text = "PRINTED!"
             btnPrint1.Enabled = False
@@ -654,9 +654,9 @@ Public Class Form1
 
     Private Sub btnPrint2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint2.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, intFamily & "2")
+        p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, strFamily & "2")
         logadd(txtVoornaam2.Text & " " & txtNaam2.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
 
         btnPrint2.Text = "PRINTED!"
         btnPrint2.Enabled = False
@@ -666,9 +666,9 @@ Public Class Form1
 
     Private Sub btnPrint3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint3.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
+        p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, strFamily & "3")
         logadd(txtVoornaam3.Text & " " & txtNaam3.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
 
         btnPrint3.Text = "PRINTED!"
         btnPrint3.Enabled = False
@@ -678,9 +678,9 @@ Public Class Form1
 
     Private Sub btnPrint4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint4.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, intFamily & "4")
+        p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, strFamily & "4")
         logadd(txtVoornaam4.Text & " " & txtNaam4.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
         btnPrint4.Text = "PRINTED!"
         btnPrint4.Enabled = False
         btnPrintALL.Enabled = False
@@ -690,9 +690,9 @@ Public Class Form1
 
     Private Sub btnPrint5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint5.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, intFamily & "5")
+        p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, strFamily & "5")
         logadd(txtVoornaam5.Text & " " & txtNaam5.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
         btnPrint5.Text = "PRINTED!"
         btnPrint5.Enabled = False
         btnPrintALL.Enabled = False
@@ -701,9 +701,9 @@ Public Class Form1
 
     Private Sub btnPrint6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint6.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, intFamily & "6")
+        p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, strFamily & "6")
         logadd(txtVoornaam6.Text & " " & txtNaam6.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
         btnPrint6.Text = "PRINTED!"
         btnPrint6.Enabled = False
         btnPrintALL.Enabled = False
@@ -711,9 +711,9 @@ Public Class Form1
     End Sub
     Private Sub btnPrint7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint7.Click
         Dim p As New PrintBandje
-        p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, intFamily & "7")
+        p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, strFamily & "7")
         logadd(txtVoornaam7.Text & " " & txtNaam7.Text & " geprint!")
-        l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
+        l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
         btnPrint7.Text = "PRINTED!"
         btnPrint7.Enabled = False
         btnPrintALL.Enabled = False
@@ -723,59 +723,59 @@ Public Class Form1
     Private Sub btnPrintALL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintALL.Click
         If btnPrint1.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, intFamily & "1")
+            p.printBandje(txtVoornaam1.Text & " " & txtNaam1.Text, strFamily & "1")
             logadd(txtVoornaam1.Text & " " & txtNaam1.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam1.Text & " " & txtNaam1.Text & "|geprint!", 2)
 
             btnPrint1.Text = "PRINTED!"
             btnPrint1.Enabled = False
         End If
         If btnPrint2.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, intFamily & "2")
+            p.printBandje(txtVoornaam2.Text & " " & txtNaam2.Text, strFamily & "2")
             logadd(txtVoornaam2.Text & " " & txtNaam2.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam2.Text & " " & txtNaam2.Text & "|geprint!", 2)
 
             btnPrint2.Text = "PRINTED!"
             btnPrint2.Enabled = False
         End If
         If btnPrint3.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, intFamily & "3")
+            p.printBandje(txtVoornaam3.Text & " " & txtNaam3.Text, strFamily & "3")
             logadd(txtVoornaam3.Text & " " & txtNaam3.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam3.Text & " " & txtNaam3.Text & "|geprint!", 2)
             btnPrint3.Text = "PRINTED!"
             btnPrint3.Enabled = False
         End If
         If btnPrint4.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, intFamily & "4")
+            p.printBandje(txtVoornaam4.Text & " " & txtNaam4.Text, strFamily & "4")
             logadd(txtVoornaam4.Text & " " & txtNaam4.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam4.Text & " " & txtNaam4.Text & "|geprint!", 2)
             btnPrint4.Text = "PRINTED!"
             btnPrint4.Enabled = False
         End If
         If btnPrint5.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, intFamily & "5")
+            p.printBandje(txtVoornaam5.Text & " " & txtNaam5.Text, strFamily & "5")
             logadd(txtVoornaam5.Text & " " & txtNaam5.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam5.Text & " " & txtNaam5.Text & "|geprint!", 2)
             btnPrint5.Text = "PRINTED!"
             btnPrint5.Enabled = False
         End If
         If btnPrint6.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, intFamily & "6")
+            p.printBandje(txtVoornaam6.Text & " " & txtNaam6.Text, strFamily & "6")
             logadd(txtVoornaam6.Text & " " & txtNaam6.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam6.Text & " " & txtNaam6.Text & "|geprint!", 2)
             btnPrint6.Text = "PRINTED!"
             btnPrint6.Enabled = False
         End If
         If btnPrint7.Visible Then
             Dim p As New PrintBandje
-            p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, intFamily & "7")
+            p.printBandje(txtVoornaam7.Text & " " & txtNaam7.Text, strFamily & "7")
             logadd(txtVoornaam7.Text & " " & txtNaam7.Text & " geprint!")
-            l.Log(Now.ToString & "=" & intFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
+            l.Log(Now.ToString & "=" & strFamily & "|" & txtVoornaam7.Text & " " & txtNaam7.Text & "|geprint!", 2)
             btnPrint7.Text = "PRINTED!"
             btnPrint7.Enabled = False
         End If
