@@ -63,7 +63,6 @@ Public Class Form1
                 MessageBox.Show("Geen resultaat gevonden!")
                 txtFamily.Text = ""
             Else
-                Dim l As New Logging
                 MessageBox.Show(ex.Message)
                 l.Log(ex.Message)
 
@@ -74,7 +73,7 @@ Public Class Form1
 
     Private Sub logadd(ByVal str As String)
         Dim x As String = txtLog.Text
-        Me.txtLog.Text = str.ToString & vbCrLf & x
+        Me.txtLog.Text = str & vbCrLf & x
     End Sub
 
     Private Sub txtFamily_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFamily.TextChanged
@@ -97,7 +96,7 @@ Public Class Form1
                 Try
                     Dim x As String
                     Dim client As New ServiceReference1.Service1SoapClient
-                    x = (client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8)))
+                    x = client.GetTicketNames(Strings.Right(Trim(txtFamily.Text), 8))
                     client.Close()
                     If x = "0" Then
                         MessageBox.Show("kan niets terugvinden met het nummer " & txtFamily.Text)
@@ -132,7 +131,7 @@ Public Class Form1
                                 txtVoornaam1.Text = strFname
                                 txtNaam1.Visible = True
                                 txtNaam1.Text = strLName
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname & " " & strLName & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname & " " & strLName & "|geprint!") Then
                                     btnPrint1.Visible = True
                                     btnPrint1.Enabled = False
 
@@ -152,7 +151,7 @@ Public Class Form1
                                 txtVoornaam2.Text = strFname2
                                 txtNaam2.Visible = True
                                 txtNaam2.Text = strLName2
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname2 & " " & strLName2 & "|geprint!") Then
                                     btnPrint2.Visible = True
                                     btnPrint2.Enabled = False
 
@@ -173,7 +172,7 @@ Public Class Form1
                                 txtVoornaam3.Text = strFname3
                                 txtNaam3.Visible = True
                                 txtNaam3.Text = strLName3
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname3 & " " & strLName3 & "|geprint!") Then
                                     btnPrint3.Visible = True
                                     btnPrint3.Enabled = False
 
@@ -194,7 +193,7 @@ Public Class Form1
                                 txtVoornaam4.Text = strFname4
                                 txtNaam4.Visible = True
                                 txtNaam4.Text = strLName4
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname4 & " " & strLName4 & "|geprint!") Then
                                     btnPrint4.Visible = True
                                     btnPrint4.Enabled = False
                                     btnPrint4.Text = "PRINTED!"
@@ -214,7 +213,7 @@ Public Class Form1
                                 txtVoornaam5.Text = strFname5
                                 txtNaam5.Visible = True
                                 txtNaam5.Text = strLName5
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname5 & " " & strLName5 & "|geprint!") Then
                                     btnPrint5.Visible = True
                                     btnPrint5.Enabled = False
                                     btnPrint5.Text = "PRINTED!"
@@ -233,7 +232,7 @@ Public Class Form1
                                 txtVoornaam6.Text = strFname6
                                 txtNaam6.Visible = True
                                 txtNaam6.Text = strLName6
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname6 & " " & strLName6 & "|geprint!") Then
                                     btnPrint6.Visible = True
                                     btnPrint6.Enabled = False
                                     btnPrint6.Text = "PRINTED!"
@@ -252,7 +251,7 @@ Public Class Form1
                                 txtVoornaam7.Text = strFname7
                                 txtNaam7.Visible = True
                                 txtNaam7.Text = strLName7
-                                If bandjeslist.Contains(strFamily.ToString & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
+                                If bandjeslist.Contains(strFamily & "|" & strFname7 & " " & strLName7 & "|geprint!") Then
                                     btnPrint7.Visible = True
                                     btnPrint7.Enabled = False
                                     btnPrint7.Text = "PRINTED!"
@@ -816,8 +815,8 @@ Public Class Form1
             ticket = Words(1).Split("|")
 
 
-            bandjeslist.Add(Words(1).ToString)
-            druklist.Add(ticket(0).ToString)
+            bandjeslist.Add(Words(1))
+            druklist.Add(ticket(0))
 
         Loop
         log_reader.Close()
@@ -847,8 +846,8 @@ Public Class Form1
             ticket = Words(1).Split("|")
 
 
-            bandjeslist.Add(Words(1).ToString)
-            druklist.Add(ticket(0).ToString)
+            bandjeslist.Add(Words(1))
+            druklist.Add(ticket(0))
 
         Loop
         log_reader.Close()
@@ -874,8 +873,8 @@ Public Class Form1
             ticket = Words(1).Split("|")
 
 
-            bandjeslist.Add(Words(1).ToString)
-            druklist.Add(ticket(0).ToString)
+            bandjeslist.Add(Words(1))
+            druklist.Add(ticket(0))
 
         Loop
         log_reader.Close()
@@ -902,8 +901,8 @@ Public Class Form1
             ticket = Words(1).Split("|")
 
 
-            bandjeslist.Add(Words(1).ToString)
-            druklist.Add(ticket(0).ToString)
+            bandjeslist.Add(Words(1))
+            druklist.Add(ticket(0))
 
         Loop
         log_reader.Close()
@@ -919,8 +918,8 @@ Public Class Form1
             Dim count As Integer
             MakeListBandjesTODAY()
             count = druklist.Where(Function(o) o.Contains("terplaatse")).Count
-            logadd("en " & (bandjeslist.Count.ToString - count).ToString & " vanuit een abonnement.")
-            logadd("waarvan " & (count.ToString) & " terplaatse aangemaakt")
+            logadd("en " & (bandjeslist.Count - count).ToString & " vanuit een abonnement.")
+            logadd("waarvan " & count.ToString & " terplaatse aangemaakt")
             logadd(bandjeslist.Count.ToString & " bandjes afgedrukt vandaag.")
 
         End If
