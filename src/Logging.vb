@@ -7,7 +7,7 @@ Public Class Logging
             Dim writer As StreamWriter = New StreamWriter(fileOutStream)
             ' OpenOrCreate keeps existing content, so seeking to the end makes each write append
             ' instead of overwriting from the start.
-            writer.BaseStream.Seek(0, SeekOrigin.[End])
+            writer.BaseStream.Seek(0, SeekOrigin.End)
             writer.WriteLine(Now() + "|" + strText)
             writer.Flush()
             writer.Close()
@@ -23,7 +23,7 @@ Public Class Logging
             Dim datum As String = Now.ToString("yyyyMMdd")
             Dim fileOutStream As FileStream = New FileStream(i & "log" & datum & ".txt", FileMode.OpenOrCreate)
             Dim writer As StreamWriter = New StreamWriter(fileOutStream)
-            writer.BaseStream.Seek(0, SeekOrigin.[End])
+            writer.BaseStream.Seek(0, SeekOrigin.End)
             writer.WriteLine(strText)
             writer.Flush()
             writer.Close()
@@ -39,7 +39,7 @@ Public Class Logging
         Try
             Dim fileOutStream As FileStream = New FileStream("save.txt", FileMode.OpenOrCreate)
             Dim writer As StreamWriter = New StreamWriter(fileOutStream)
-            writer.BaseStream.Seek(0, SeekOrigin.[End])
+            writer.BaseStream.Seek(0, SeekOrigin.End)
             writer.WriteLine(strText)
             writer.Flush()
             writer.Close()
