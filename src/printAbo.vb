@@ -30,8 +30,7 @@ Public Class PrintAbo
             pd = New PrintDocument
             AddHandler pd.PrintPage, AddressOf Me.pd_Print
             ' StandardPrintController prints without showing the progress dialog.
-            Dim controller = New StandardPrintController
-            pd.PrintController = controller
+            pd.PrintController = New StandardPrintController
             pd.Print()
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -44,10 +43,7 @@ Public Class PrintAbo
 
     Private Sub DrawIt(G As Graphics)
         Dim f As Font
-        Dim Fbc As Font
         f = New Font("Calibri", 10, FontStyle.Bold)
-        Fbc = New Font("Calibri", 10, FontStyle.Regular)
-        Dim z As Font = New Font("Calibri", 4, FontStyle.Bold)
         ' Units are hundredths of an inch. The name box spans y 145–205 and the company box
         ' 205–265, sharing an edge. The QR code at y 210 and its text at 270 sit over and below
         ' the company box.
@@ -63,8 +59,6 @@ Public Class PrintAbo
         G.DrawRectangle(Pens.Black, r)
         G.DrawRectangle(Pens.Black, rb)
         f.Dispose()
-        Fbc.Dispose()
-        z.Dispose()
         Strfor.Dispose()
     End Sub
 End Class
